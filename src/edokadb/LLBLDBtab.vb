@@ -1,0 +1,7 @@
+Imports System.Data.SqlClient
+Imports EDKB14WS.edokadb.LLBLError
+
+Namespace edokadb
+
+
+End Namespace
