@@ -61,6 +61,25 @@ Public Class Service1
     End Sub
 
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub OnStart(ByVal args() As String)
+        Watch_Directory = AppSettings("Watch_Directory")
+        LogFileOK = AppSettings("LogFileOK")
+        LogFileNOK = AppSettings("LogFileNOK")
+        LogFileDebug = AppSettings("LogFileDebug")
+        Globals.LogEntry = New Log(LogFileOK, LogFileNOK, LogFileDebug)
+
+        If Init_Filewatcher() Then Start_Watching()
+        WriteToEventLog("EDKB14WS gestartet: " & Watch_Directory)
+
+        WatchTimer.Interval = AppSettings("Timer_Interval")
+        WatchTimer.Enabled = True
+    End Sub
+
     Protected Overrides Sub OnStop()
 
     End Sub
