@@ -2,6 +2,10 @@ Imports EDKB14WS.edokadb
 
 Public Class DokumentTests
 
+    Public Sub New()
+        NewDatabase()
+    End Sub
+
     <Fact>
     Public Sub Dokument_round_trip()
         Dim Dokument As New clsDokument With {.sDokumentid = "R1", .iStatusnr = 1, .sBemerkung = "neu", .bAktiv = True, .daErstelltam = New DateTime(2026, 1, 2, 3, 4, 5)}

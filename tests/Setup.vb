@@ -7,11 +7,12 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The tests run on the shipped App.config; these helpers change its settings for a test, and
-''' create the database of its connection string from dokument.sql once.
+''' create the database of its connection string from dokument.sql.
 ''' </summary>
 Module Setup
 
-    Sub New()
+    ''' <summary>Creates the database of the connection string anew, empty, from dokument.sql.</summary>
+    Sub NewDatabase()
         Dim Setting As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("edokadb")
         Directory.CreateDirectory("run")
         File.Delete("run/edoka.db")
@@ -35,10 +36,11 @@ Module Setup
     End Sub
 
     ''' <summary>
-    ''' Points Watch_Directory (in), Done_Directory (done) and the log files at a new folder, sets
-    ''' Globals.LogEntry over them and returns the folder.
+    ''' Creates a new database, points Watch_Directory (in), Done_Directory (done) and the log files
+    ''' at a new folder, sets Globals.LogEntry over them and returns the folder.
     ''' </summary>
     Function NewFolder() As String
+        NewDatabase()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         For Each Name As String In New String() {"in", "done"}
             Directory.CreateDirectory(Path.Combine(Folder, Name))
