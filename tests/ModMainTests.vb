@@ -2,6 +2,10 @@ Imports EDKB14WS.edokadb
 
 Public Class ModMainTests
 
+    Public Sub New()
+        NewDatabase()
+    End Sub
+
     Private Sub Insert(ByVal Dokumentid As String)
         Assert.True(New clsDokument With {.sDokumentid = Dokumentid, .iStatusnr = 1, .sBemerkung = "alt"}.Insert())
     End Sub

@@ -36,11 +36,10 @@ Module Setup
     End Sub
 
     ''' <summary>
-    ''' Creates a new database, points Watch_Directory (in), Done_Directory (done) and the log files
-    ''' at a new folder, sets Globals.LogEntry over them and returns the folder.
+    ''' Points Watch_Directory (in), Done_Directory (done) and the log files at a new folder, sets
+    ''' Globals.LogEntry over them and returns the folder.
     ''' </summary>
     Function NewFolder() As String
-        NewDatabase()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         For Each Name As String In New String() {"in", "done"}
             Directory.CreateDirectory(Path.Combine(Folder, Name))
