@@ -157,6 +157,8 @@ Public Class Service1
             ' Any failure is returned as False rather than thrown.
             Return False
 
+        Finally
+            objEventLog.Dispose()
         End Try
 
     End Function
