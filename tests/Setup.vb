@@ -13,12 +13,9 @@ Module Setup
 
     ''' <summary>Creates the database of the connection string anew, empty, from dokument.sql.</summary>
     Sub NewDatabase()
-        Dim Setting As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("edokadb")
         Directory.CreateDirectory("run")
         File.Delete("run/edoka.db")
-        Using Connection As DbConnection = DbProviderFactories.GetFactory(Setting.ProviderName).CreateConnection()
-            Connection.ConnectionString = Setting.ConnectionString
-            Connection.Open()
+        Using Connection As DbConnection = New edokadb.clsDokument().Connect()
             Dim Schema As DbCommand = Connection.CreateCommand()
             Schema.CommandText = File.ReadAllText("dokument.sql")
             Schema.ExecuteNonQuery()

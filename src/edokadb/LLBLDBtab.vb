@@ -57,7 +57,7 @@ Public MustInherit Class clsDBInteractionBase
 		End If
 	End Sub
 
-	Private Function Connect() As DbConnection
+	Friend Function Connect() As DbConnection
 		Dim setting As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("edokadb")
 		Dim connection As DbConnection = DbProviderFactories.GetFactory(setting.ProviderName).CreateConnection()
 		connection.ConnectionString = setting.ConnectionString
